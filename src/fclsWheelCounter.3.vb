@@ -1,0 +1,3 @@
+Partial Public Class fclsWheelCounter
+    Inherits System.Windows.Forms.Form
+End Class
