@@ -25,6 +25,18 @@ Partial Public Class fclsWheelCounter
     ''' One builder is shared for the form's lifetime and starts empty.
     ''' </summary>
     Private stbData As New StringBuilder()
+    ''' <summary>
+    ''' ParseWord's place in stbData: the print paging reads the text on from here.
+    ''' </summary>
+    Private curcharindex As Integer
+
+    ''' <summary>
+    ''' The On-Line monitor's first and latest value of each frame, indexed by the frame's number up
+    ''' to bytMaxUnitMonitoring.
+    ''' </summary>
+    Private intInitialCoilValues() As Integer
+    Private intChange() As Integer
+    Private bytMaxUnitMonitoring As Byte
 
     ''' <summary>
     ''' InitializeComponent must run first, since the controls below stay Nothing until it creates
