@@ -127,7 +127,7 @@ Partial Public Class fclsWheelCounter
                 UnitInfo = Chr(16 + bytWhCmps)
 
         End Select
-        intRTN = strAuto.Substring(11, 2)
+        intRTN = Val("&H" & strAuto.Substring(11, 2))
         UnitInfo = UnitInfo & Chr(intRTN)
 
     End Function

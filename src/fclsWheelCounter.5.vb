@@ -22,9 +22,9 @@ Partial Public Class fclsWheelCounter
 
         End If
 
-        ' Val reads leading digits only, so "12ab" is taken as 12 and non-numeric text as 0, which
-        ' is rejected.
-        If Val(txtMMIdNum.Text) < 4 Then
+        ' The ID is hex, as Auto-detect lists it, so "0A" is taken as 10; text that is not hex is 0,
+        ' which is rejected.
+        If Val("&H" & txtMMIdNum.Text) < 4 Then
 
             MessageBox.Show("ID number must be greater than/equal to 4.", "Add", _
             MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -67,7 +67,7 @@ Partial Public Class fclsWheelCounter
 
         Else
 
-            If Val(txtMMIdNum.Text) < 4 Then
+            If Val("&H" & txtMMIdNum.Text) < 4 Then
 
                 MessageBox.Show("ID number must be greater than/equal to 4.", "Add", _
                 MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -720,10 +720,10 @@ MainErrorTrap:
 
             End If
 
-            ' Count changes from units where Odd(strAddress) holds are added to the zone total and
+            ' Count changes from units with an odd ID number are added to the zone total and
             ' the rest subtracted. A positive total shows "In Zone"; zero or below clears the
             ' label.
-            If Odd(strAddress) Then
+            If Odd(CStr(Asc(strAddress))) Then
 
                 intMainSum = intMainSum + intDiff
 
@@ -930,7 +930,7 @@ MainErrorTrap:
 
                 End If
 
-                If Odd(strAddress) Then
+                If Odd(CStr(Asc(strAddress))) Then
 
                     intMainSum = intMainSum + intDiff
 

@@ -66,14 +66,14 @@ Public Class FormTests
             Assert.Equal("05", frm.txtIdNum.Text)
             Assert.True(frm.optAutoNormal.Checked)
 
-            frm.txtMMIdNum.Text = "06"
+            frm.txtMMIdNum.Text = "0A"
             frm.optAutoDisable.Checked = True
             frm.btnReplace.PerformClick()
-            Assert.Equal("Disabled   06   0000  0000", frm.lstSetup.Items(0))
+            Assert.Equal("Disabled   0A   0000  0000", frm.lstSetup.Items(0))
 
             frm.lstSetup.SelectedIndex = 1
             frm.btnDelete.PerformClick()
-            Assert.Equal({"Disabled   06   0000  0000"}, frm.lstSetup.Items.Cast(Of String))
+            Assert.Equal({"Disabled   0A   0000  0000"}, frm.lstSetup.Items.Cast(Of String))
 
             Assert.Equal({"Confirm Delete"}, Answering(AddressOf frm.btnDeleteAll.PerformClick, Press("No")))
             Assert.Equal(1, frm.lstSetup.Items.Count)
@@ -84,7 +84,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub AddRefusesAnEmptyALowAndARepeatedId()
+    Public Sub AddTakesHexIdsAndRefusesAnEmptyALowAndARepeatedId()
         Using frm As fclsWheelCounter = StartForm()
             Assert.Equal({"Add"}, Answering(AddressOf frm.btnAdd.PerformClick))
             frm.txtMMIdNum.Text = "03"
@@ -92,8 +92,9 @@ Public Class FormTests
             Assert.Equal("", frm.txtMMIdNum.Text)
             Assert.Equal(0, frm.lstSetup.Items.Count)
 
-            frm.txtMMIdNum.Text = "07"
-            frm.btnAdd.PerformClick()
+            frm.txtMMIdNum.Text = "0A"
+            Assert.Empty(Answering(AddressOf frm.btnAdd.PerformClick))
+            Assert.Equal("0A", Mid(frm.lstSetup.Items(0).ToString, 12, 2))
             Assert.Equal({"Add"}, Answering(AddressOf frm.btnAdd.PerformClick))
             Assert.Equal(1, frm.lstSetup.Items.Count)
         End Using
