@@ -22,7 +22,6 @@ Public Class dlgKeyPad
         Next
         Me.ClientSize = New Size(188, 232)
         Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
-        Me.StartPosition = FormStartPosition.CenterParent
         Me.Text = "Keypad"
     End Sub
 
