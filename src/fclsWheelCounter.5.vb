@@ -287,6 +287,7 @@ Partial Public Class fclsWheelCounter
         pgbAutoDetect.Value = 0
 
         blnAutoDetect = False
+        g_blnAutoDetect = False
 
         btnSendCoilData.Enabled = True
         btnReadCoilData.Enabled = True
