@@ -16,8 +16,28 @@ Public Module Helpers
         EnterNewFolder(iniLines)
         Dim frm As New fclsWheelCounter()
         frm.Show()
+        CloseUnanswered(frm)
         Return frm
     End Function
+
+    ''' <summary>
+    ''' While the form lives, a modal window that no answer takes within a second is closed, so
+    ''' that a message the test did not expect fails the test instead of blocking it.
+    ''' </summary>
+    Private Sub CloseUnanswered(ByVal frm As Form)
+        Dim waiting As New List(Of Form)
+        Dim tmrWatch As New Timer With {.Interval = 1000}
+        AddHandler tmrWatch.Tick,
+            Sub()
+                Dim modals As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+                For Each frmModal As Form In modals.Intersect(waiting)
+                    frmModal.BeginInvoke(New Action(AddressOf frmModal.Close))
+                Next
+                waiting = modals
+            End Sub
+        AddHandler frm.Disposed, Sub() tmrWatch.Dispose()
+        tmrWatch.Start()
+    End Sub
 
     Public Sub EnterNewFolder(ByVal ParamArray iniLines() As String)
         Dim strDir As String = Path.Combine(Path.GetTempPath(), "wheelcounter-" & Guid.NewGuid().ToString("N"))
@@ -85,6 +105,17 @@ Public Module Helpers
     ''' <summary>Raises a mouse event, such as "Click" or "DoubleClick", as the user's mouse does.</summary>
     Public Sub Raise(ByVal ctl As Control, ByVal strEvent As String)
         GetType(Control).GetMethod("On" & strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs the action once, after the given time, while a handler of the form runs.</summary>
+    Public Sub Later(ByVal intMilliseconds As Integer, ByVal action As Action)
+        Dim tmrLater As New Timer With {.Interval = intMilliseconds}
+        AddHandler tmrLater.Tick,
+            Sub()
+                tmrLater.Dispose()
+                action()
+            End Sub
+        tmrLater.Start()
     End Sub
 
     ''' <summary>Lets the form's messages and timers run for the given time.</summary>
