@@ -260,6 +260,8 @@ Partial Public Class fclsWheelCounter
                                   New StringFormat())
 
             e.HasMorePages = False
+            ' The job ends here, so nothing is left over to start the next job's first page.
+            m_strContent = ""
 
             ' If there's only enough information to fill more than one page
         Else
