@@ -190,7 +190,6 @@ Public Class WheelDetector
             End If
         End If
         If bytCommand < m_words.Count Then intWord = m_words(bytCommand)
-        If bytData IsNot Nothing Then intWord = {bytData(0), bytData(1), intWord(2)}
         Return {CByte(intWord(0)), CByte(intWord(1)), CByte(intWord(2) >> 8), CByte(intWord(2) And &HFF)}
     End Function
 
