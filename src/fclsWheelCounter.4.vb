@@ -146,6 +146,8 @@ Partial Public Class fclsWheelCounter
         End While
         dblEndtime = DateAndTime.Timer + 2
         While DateAndTime.Timer < dblEndtime And blnReceived = False
+            ' Past midnight the Timer starts again from 0, and the deadline goes back a day with it.
+            If DateAndTime.Timer + 86000 < dblEndtime Then dblEndtime = dblEndtime - 86400
         End While
         If Not blnAutoDetect Then
             If Not blnReceived Then

@@ -761,6 +761,9 @@ MainErrorTrap:
                 'Prevents window from freezing
                 Application.DoEvents()
 
+                ' Past midnight the Timer starts again from 0, and the deadline goes back a day with it.
+                If DateAndTime.Timer + 86000 < dblTimer Then dblTimer = dblTimer - 86400
+
             Loop Until DateAndTime.Timer >= dblTimer
 
             ' Wraps to the first unit after the last, so the list is polled in turn until Stop.
@@ -964,6 +967,9 @@ MainErrorTrap:
 
                     'Prevents window from freezing
                     Application.DoEvents()
+
+                    ' Past midnight the Timer starts again from 0, and the deadline goes back a day with it.
+                    If DateAndTime.Timer + 86000 < dblTimer Then dblTimer = dblTimer - 86400
 
                 Loop Until DateAndTime.Timer >= dblTimer
 
