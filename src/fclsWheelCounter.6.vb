@@ -153,9 +153,11 @@ Partial Public Class fclsWheelCounter
                 If strRxdata <> strSetIDNum Then
                     MessageBox.Show("Verify Error.", "Communication Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     lblWSStatus.Text = " Download failure."
+                    Exit Sub
                 End If
             Else
                 lblWSStatus.Text = " Download failure."
+                Exit Sub
             End If
 
             txtMMIdNum.Text = txtIdNum.Text
@@ -176,7 +178,8 @@ Partial Public Class fclsWheelCounter
 
     ''' <summary>
     ''' Runs one pass per setup line plus one more pass. The extra pass sends two zero chars to mark
-    ''' the end of the unit list. The first failed or mismatched echo stops the loop.
+    ''' the end of the unit list. The first failed or mismatched echo stops the send, and the status
+    ''' keeps its failure.
     ''' </summary>
     Private Sub btnSendModSetup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSendModSetup.Click
         'Purpose: To send a list of Setme's from the setup listbox.
@@ -220,11 +223,11 @@ Partial Public Class fclsWheelCounter
                     If strRxdata <> strSetIDNum Then
                         MsgBox("Verify Error.", MsgBoxStyle.Critical, "Communication Error")
                         lblMMStatus.Text = " Download failure."
-                        Exit For
+                        Exit Sub
                     End If
                 Else
                     lblMMStatus.Text = " Download failure."
-                    Exit For
+                    Exit Sub
                 End If
                 blnReceived = False
             Next

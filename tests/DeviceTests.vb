@@ -69,6 +69,13 @@ Public Class DeviceTests
             Assert.Equal(" Download complete.", frm.lblWSStatus.Text)
             frm.btnReadIdNum.PerformClick()
             Assert.Equal("09", frm.txtIdNum.Text)
+
+            ' No sensor answers to 0B: the failure stays, and the main module's ID box keeps its ID.
+            frm.txtIdNum.Text = "0B"
+            frm.txtNewIDNum.Text = "0C"
+            Assert.Equal({"Communication Error"}, Answering(AddressOf frm.btnSendIdNum.PerformClick, Press("OK")))
+            Assert.Equal(" Download failure.", frm.lblWSStatus.Text)
+            Assert.Equal("09", frm.txtMMIdNum.Text)
         End Using
     End Sub
 
@@ -246,13 +253,19 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub APortWithNothingOnItFailsTheRead()
+    Public Sub APortWithNothingOnItFailsTheReadAndTheSend()
         Using frm As fclsWheelCounter = StartForm()
             frm.mnuCom2.PerformClick()
             frm.TabControl1.SelectedIndex = 1
             Assert.Equal({"Communication Error"}, Answering(AddressOf frm.btnReadIdNum.PerformClick, Press("OK")))
             Assert.Equal(" Upload failure.", frm.lblWSStatus.Text)
             Assert.Equal("", frm.txtIdNum.Text)
+
+            frm.TabControl1.SelectedIndex = 0
+            frm.txtMMIdNum.Text = "05"
+            frm.btnAdd.PerformClick()
+            Assert.Equal({"Communication Error"}, Answering(AddressOf frm.btnSendModSetup.PerformClick, Press("OK")))
+            Assert.Equal(" Download failure.", frm.lblMMStatus.Text)
         End Using
     End Sub
 
