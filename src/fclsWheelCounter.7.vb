@@ -57,6 +57,7 @@ Partial Public Class fclsWheelCounter
                     lstSetup.Items.Add(strBuffer)
                 Next
 
+                lstDiagnose.Items.Clear()
                 For intLoop = 0 To intDiagEntryQTY - 1
                     Input(2, strBuffer)
                     lstDiagnose.Items.Add(strBuffer)

@@ -136,6 +136,8 @@ Public Class FormTests
         Using frm As fclsWheelCounter = StartForm()
             frm.chkWheelComp.Checked = False
             Answering(AddressOf frm.mnuOpen.PerformClick, PickFile(strFile))
+            ' Opening a file again replaces the lists, it does not add to them.
+            Answering(AddressOf frm.mnuOpen.PerformClick, PickFile(strFile))
             Assert.Equal({"Normal     05   0000  0000", "Reverse    1C   0000  0000"}, frm.lstSetup.Items.Cast(Of String))
             Assert.Equal({" 5       05  08      40      0A  0E      42    46/28    40/42   PASSED"}, frm.lstDiagnose.Items.Cast(Of String))
             Assert.Equal("Track 4, east side", frm.txtComments.Text)
