@@ -438,6 +438,8 @@ MainErrorTrap:
 
                     End If
 
+                    strAddress = strAddress.Substring(bytOffSet, 4)
+
                     Select Case bytStorage
 
                         Case 0 To 3, 5 To 6

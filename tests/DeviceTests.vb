@@ -246,6 +246,10 @@ Public Class DeviceTests
                 frm.btnReadIdNum.PerformClick()
                 Assert.Equal("05", frm.txtIdNum.Text)
                 Assert.Equal("24", frm.lblWSVersion.Text)
+
+                frm.TabControl1.SelectedIndex = 3
+                frm.btnCheck.PerformClick()
+                Assert.Equal(" 5       05  08      82      0A  0E      7C    30/40    7E/80   PASSED", frm.lstDiagnose.Items(0))
             End Using
         Finally
             Environment.SetEnvironmentVariable("WHEEL_LINE", Nothing)
