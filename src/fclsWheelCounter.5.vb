@@ -306,6 +306,17 @@ MainErrorTrap:
 
         MainErrorTrap()
 
+        pgbAutoDetect.Value = 0
+
+        blnAutoDetect = False
+        g_blnAutoDetect = False
+
+        btnSendCoilData.Enabled = True
+        btnReadCoilData.Enabled = True
+        btnReadIdNum.Enabled = True
+
+        btnAutoDetect.Text = "Start"
+
     End Sub
 
     Private Sub btnAutoDetect_Click(ByVal sender As System.Object, _
@@ -576,6 +587,11 @@ MainErrorTrap:
 MainErrorTrap:
 
         MainErrorTrap()
+
+        grpMonitor.Enabled = True
+        btnCheck.Enabled = True
+        pgbScanDiag.Value = 0
+        blnAutoDetect = False
 
     End Sub
 
