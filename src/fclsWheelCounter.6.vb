@@ -297,13 +297,12 @@ Partial Public Class fclsWheelCounter
                 Application.DoEvents()
                 If blnStopped = True Or blnReceived = True Then
                     If blnStopped = True Then Exit Do
-                    blnFound = False
                     ' Fewer than 80 chars ends monitoring and returns the buttons to their idle
                     ' state.
                     If Len(strRxdata) < 80 And blnStopped = False Then
                         If srlPort.IsOpen Then srlPort.Close()
                         With srlPort
-                            .ReceivedBytesThreshold = 0
+                            .ReceivedBytesThreshold = 1
                             .ReadBufferSize = 16
                         End With
                         btnStartMon.Enabled = True
@@ -327,6 +326,7 @@ Partial Public Class fclsWheelCounter
                     ' Starts 1, 9, ... 65 give nine frames covering 72 chars. In each frame, char
                     ' 2 is the frame number and chars 6 and 7 are the reading.
                     For bytCoilStart = 1 To 65 Step 8 'The Frames
+                        blnFound = False
                         strMonData = Mid(strRxdata, bytCoilStart, 8)
                         bytFrame = Asc(Mid(strMonData, 2, 1))
                         bytByte1 = CByte(Asc(Mid(strMonData, 6, 1))) 'MSB
