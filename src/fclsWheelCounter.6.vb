@@ -207,7 +207,7 @@ Partial Public Class fclsWheelCounter
                     .DiscardOutBuffer()
                 End With
                 If bytL = lstSetup.Items.Count Then 'because we send an extra line here.
-                    lstSetup.SetSelected(0, False)
+                    If lstSetup.Items.Count > 0 Then lstSetup.SetSelected(0, False)
                     strSetIDNum = Chr(0) & Chr(0) 'Setup.Units completed.
                 Else
                     lstSetup.SetSelected(bytL, True)
@@ -512,17 +512,15 @@ Partial Public Class fclsWheelCounter
     End Sub
 
     Private Sub mnuRS232_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRS232.Click
-        ' Flipping both keeps exactly one of the two checked, as long as exactly one was checked
-        ' before.
-        mnuRS232.Checked = Not mnuRS232.Checked
-        mnuRS485.Checked = Not mnuRS485.Checked
+        mnuRS232.Checked = True
+        mnuRS485.Checked = False
         strLinetype = "RS232"
         InitWrite()
     End Sub
 
     Private Sub mnuRS485_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRS485.Click
-        mnuRS485.Checked = Not mnuRS485.Checked
-        mnuRS232.Checked = Not mnuRS232.Checked
+        mnuRS485.Checked = True
+        mnuRS232.Checked = False
         strLinetype = "RS485"
         InitWrite()
     End Sub

@@ -275,6 +275,7 @@ Partial Public Class fclsWheelCounter
             ' The word already fetched but not printed opens the next page, so it is not lost.
             m_strContent = strWord
         End If
+        fntContent.Dispose()
     End Sub
 #End Region
 
@@ -324,7 +325,7 @@ Partial Public Class fclsWheelCounter
 
         ' Read in the data.  Note that you can read less than the read buffer contains
         ' without consequence.
-        srlPort.Read(bytRxBuffer, 0, intQTYDataInBuffer)
+        intQTYDataInBuffer = srlPort.Read(bytRxBuffer, 0, intQTYDataInBuffer)
 
         ' Dump the receive and send buffers
         With srlPort
