@@ -1,3 +1,0 @@
-Partial Public Class fclsWheelCounter
-    Inherits System.Windows.Forms.Form
-End Class
