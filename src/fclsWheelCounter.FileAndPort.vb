@@ -92,11 +92,9 @@ Partial Public Class fclsWheelCounter
             ' The edit and send buttons are enabled only when the file supplied at least one setup
             ' entry.
             If lstSetup.Items.Count <> 0 Then
-                For intLoop = 1 To 3
-                    btnReplace.Enabled = True
-                    btnDelete.Enabled = True
-                    btnDeleteAll.Enabled = True
-                Next
+                btnReplace.Enabled = True
+                btnDelete.Enabled = True
+                btnDeleteAll.Enabled = True
                 btnSendModSetup.Enabled = True
             End If
 
@@ -115,10 +113,9 @@ Partial Public Class fclsWheelCounter
         ' Purpose: To initiate printing setups
         ' Used By: File->Print
 
-        Const strLINE_FEED As String = vbCrLf
+        Const strLineFeed As String = vbCrLf
 
         Dim strWheelComp As String = "Disabled"
-        Dim strLineFeed As String = strLINE_FEED
         Dim intLoop As Integer
         Dim strErrMsg As String
 

@@ -23,7 +23,6 @@ Partial Public Class fclsWheelCounter
 
     Public Function BinByte(ByVal strHexbyte As String) As String
 
-        Dim strBinByte As String             'Binary byte string
         Dim sbBinByte As Text.StringBuilder  'Binary byte as StringBuilder
         Dim intMultiplier As Integer         'Value of the current bit
         Dim bytMultiplicand As Byte          'Index of the current bit
@@ -43,10 +42,7 @@ Partial Public Class fclsWheelCounter
             'Divide intMultiplier by 2
             intMultiplier /= 2
         Next
-        'Set string to the string that was
-        'created by the StringBuilder object
-        strBinByte = sbBinByte.ToString
-        Return strBinByte
+        Return sbBinByte.ToString
 
     End Function
 
@@ -257,7 +253,6 @@ Partial Public Class fclsWheelCounter
 
         Dim bytArray(5) As Byte         'Holds the six bytes that make up the time and date stamp
         Dim intIndex As Integer         'Serves as an index as the for-next loop cycles
-        Dim intValue As Integer         'Numeric value of the current byte
         Dim strVal As String            'Contains string representation of time/date stamp data
         '
         'Here, the current time and date stamp is converted from a string of numeric digits to a
@@ -267,7 +262,6 @@ Partial Public Class fclsWheelCounter
         strVal = lblCurrentStamp.Text
         For bytIndex As Byte = 0 To 10 Step 2
             bytArray(intIndex) = strVal.Substring(bytIndex, 2)
-            intValue = bytArray(intIndex)
             intIndex += 1
         Next
         stamp(0) = Chr(bytArray(0)) & Chr(bytArray(1))
@@ -530,9 +524,9 @@ READ:
                 Next
 
                 If optWSDateTime.Checked Then
-                    lblWSVersion.Text = Chr(Asc(strData.Substring(1, 1))) & Chr(Asc(strData.Substring(2, 1)))
+                    lblWSVersion.Text = strData.Substring(1, 2)
                 Else
-                    lblMMVersion.Text = Chr(Asc(strData.Substring(1, 1))) & Chr(Asc(strData.Substring(2, 1)))
+                    lblMMVersion.Text = strData.Substring(1, 2)
                 End If
                 lblDTStatus.Text = " Upload complete."
             End If

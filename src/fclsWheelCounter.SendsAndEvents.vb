@@ -256,8 +256,6 @@ Partial Public Class fclsWheelCounter
         Dim bytByte2 As Byte
         Dim bytCoilStart As Byte
         Dim bytSign As Integer
-        Dim blnSetColor As Boolean
-        Dim intArray() As Boolean
         Dim bytMSB As Integer
         Dim bytItem As Integer
         Dim bytFrame As Integer
@@ -265,13 +263,10 @@ Partial Public Class fclsWheelCounter
         Dim bytWindowSize As Integer
         Dim strItemValue As String
         Dim strMonData As String = ""
-        blnFound = False
-        blnSetColor = True
         lstMonitor.Items.Clear()
         Try
             ReDim Preserve intInitialCoilValues(bytMaxUnitMonitoring)
             ReDim Preserve intChange(bytMaxUnitMonitoring)
-            ReDim Preserve intArray(bytMaxUnitMonitoring)
             blnStopped = False
             blnReceived = False
             btnStartMon.Enabled = False
@@ -348,13 +343,12 @@ Partial Public Class fclsWheelCounter
                                     ' minus current on even frames. First 100, now 120 gives 20 on
                                     ' an odd frame and -20 on an even one.
                                     If Odd(CStr(bytFrame)) Then  'Coil readings are read in pairs.
-                                        bytWindowSize = (bytSign - intInitialCoilValues(CInt(bytFrame)))
+                                        bytWindowSize = (bytSign - intInitialCoilValues(bytFrame))
                                     Else
-                                        bytWindowSize = (intInitialCoilValues(CInt(bytFrame)) - bytSign)
+                                        bytWindowSize = (intInitialCoilValues(bytFrame) - bytSign)
                                     End If
                                     lstMonitor.Items(bytItem).SubItems(3).Text = CStr(bytWindowSize)
-                                    intChange(CInt(bytFrame)) = bytSign 'keep updating the frame on our array so we can see where coils stand individually
-                                    intArray(CInt(bytFrame)) = True
+                                    intChange(bytFrame) = bytSign 'keep updating the frame on our array so we can see where coils stand individually
                                     blnFound = True
                                     Exit For
                                 End If
@@ -366,17 +360,16 @@ Partial Public Class fclsWheelCounter
                         If blnFound = False Then
                             'if array dimensions are not big enough reset them.
                             If bytFrame > bytMaxUnitMonitoring Then
-                                ReDim Preserve intChange(CInt(bytFrame))
-                                ReDim Preserve intInitialCoilValues(CInt(bytFrame))
-                                ReDim Preserve intArray(CInt(bytFrame))
+                                ReDim Preserve intChange(bytFrame)
+                                ReDim Preserve intInitialCoilValues(bytFrame)
                                 bytMaxUnitMonitoring = CByte(bytFrame)
                             End If
                             lstItem = lstMonitor.Items.Add(CStr(bytFrame))
                             lstItem.SubItems.Add(strItemValue)
-                            intInitialCoilValues(CInt(bytFrame)) = CInt(strItemValue)
+                            intInitialCoilValues(bytFrame) = CInt(strItemValue)
                             lstItem.SubItems.Add("0")
                             lstItem.SubItems.Add("0")
-                            intChange(CInt(bytFrame)) = 0
+                            intChange(bytFrame) = 0
                         End If
                         Application.DoEvents()
                     Next
@@ -446,7 +439,7 @@ Partial Public Class fclsWheelCounter
             End If
             ' The unit ID sits at chars 12 and 13 of a setup line, after the 8-char mode text.
             txtMMIdNum.Text = Mid(CStr(lstSetup.SelectedItem), 12, 2)
-            txtIdNum.Text = (txtMMIdNum.Text)
+            txtIdNum.Text = txtMMIdNum.Text
         End If
     End Sub
 
@@ -546,10 +539,6 @@ Partial Public Class fclsWheelCounter
             strStamp += Mid(strDateTime, bytItem, 2)
         Next
         lblCurrentStamp.Text = strStamp
-        dtmDateTime = Nothing
-        strDateTime = Nothing
-        strStamp = Nothing
-        bytItem = Nothing
     End Sub
 
     Private Sub txtComments_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtComments.TextChanged
@@ -578,7 +567,7 @@ Partial Public Class fclsWheelCounter
     Private Sub txtMMIdNum_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtMMIdNum.LostFocus
         'Purpose: To add a zero when a single number is entered
         txtMMIdNum.Text = txtMMIdNum.Text.PadLeft(2, "0"c)
-        txtIdNum.Text = (txtMMIdNum.Text)
+        txtIdNum.Text = txtMMIdNum.Text
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -586,10 +575,9 @@ Partial Public Class fclsWheelCounter
         ' The clock timer runs only while the tab at index 2 is shown.
         If TabControl1.SelectedIndex = 2 Then
             lblUnitStamp.Text = ""
-            lblCurrentDate.Text = Format(dtmDTStuff.ToLongDateString, "")
-            lblCurrentTime.Text = Format(dtmDTStuff.ToLongTimeString, "")
+            lblCurrentDate.Text = dtmDTStuff.ToLongDateString
+            lblCurrentTime.Text = dtmDTStuff.ToLongTimeString
             Timer1.Enabled = True
-            dtmDTStuff = Nothing
         Else
             Timer1.Enabled = False
         End If

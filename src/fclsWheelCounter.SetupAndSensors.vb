@@ -3,8 +3,6 @@ Imports System.IO.Ports
 Partial Public Class fclsWheelCounter
     Inherits System.Windows.Forms.Form
 
-    Private d() As Integer
-
 #Region "Setup Buttons"
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, _
@@ -165,7 +163,6 @@ Partial Public Class fclsWheelCounter
     Public Sub AutoDetect()
 
         Dim strAddress As String = ""
-        Dim bytAddress As Byte
         Dim bytCount As Byte
         Dim intCount As Integer
         Dim bytOffSet As Byte = 0
@@ -252,7 +249,7 @@ Partial Public Class fclsWheelCounter
                 strAddress = strAddress.Substring(bytOffSet, 4)
 
                 ' Address 10, for example, is listed as "0A".
-                strTemp = Hex(Asc(Chr(bytCount)))
+                strTemp = Hex(bytCount)
 
                 strTemp = strTemp.PadLeft(2, "0"c)
 
@@ -463,7 +460,7 @@ MainErrorTrap:
 
                             strLastReadValue(bytStorage) = strTemp
 
-                            bytLoop = Val("&h" & Hex(Asc(Mid(strAddress, 3, 1))))
+                            bytLoop = Asc(Mid(strAddress, 3, 1))
 
                             ' bytLoop is byte 3 as a number, so the limits below are decimal.
                             If bytStorage = 0 Then
@@ -545,7 +542,7 @@ MainErrorTrap:
                 ' Columns run in the order 0, 1, 5, 2, 3, 6, 4, 7, not index order. The address
                 ' here is not zero-padded, so addresses 4..15 print one digit (e.g. "A") and shift
                 ' the row by one character.
-                strValue = Space(1) & Hex(Asc(Chr(bytCount))) & Space(7) & strLastReadValue(0) & _
+                strValue = Space(1) & Hex(bytCount) & Space(7) & strLastReadValue(0) & _
                            Space(2) & strLastReadValue(1) & Space(6) & strLastReadValue(5) & _
                            Space(6) & strLastReadValue(2) & Space(2) & strLastReadValue(3) & _
                            Space(6) & strLastReadValue(6) & Space(4) & strLastReadValue(4) & _
@@ -609,7 +606,6 @@ MainErrorTrap:
         Dim dblTimer As Double
         Dim strTemp As String = ""
         Dim strAddress As String
-        Dim sngSum As Single
         Dim strMainCount As String = ""
         Dim strCount As String = ""
         Dim blnGoodMonitor As Boolean = True
@@ -619,8 +615,6 @@ MainErrorTrap:
         Dim intDiff As Integer
         Dim intPointer() As Integer
         Dim intMainPointer As Integer
-        Dim sngResult As Single
-        Dim intCounted As Integer
         Dim intFinalSum As Integer
 
         On Error GoTo MainErrorTrap
@@ -763,7 +757,7 @@ MainErrorTrap:
             End If
 
             ' The magnitude is shown, so a total of -3 displays as "0003".
-            intFinalSum = Fix(Math.Abs(intMainSum))
+            intFinalSum = Math.Abs(intMainSum)
 
             lblWheelCount.Text = Format(intFinalSum, "0000")
 
@@ -866,7 +860,6 @@ MainErrorTrap:
         Dim strCommand As String
         Dim blnFirstScan As Boolean = True
         Dim strMainCount As String = ""
-        Dim blnGoodMonitor As Boolean = True
 
         Try
 
@@ -972,7 +965,7 @@ MainErrorTrap:
 
                 End If
 
-                Dim intFinalSum As Integer = Fix(Math.Abs(intMainSum))
+                Dim intFinalSum As Integer = Math.Abs(intMainSum)
 
                 lblWheelCount.Text = Format(intFinalSum, "0000")
 

@@ -11,7 +11,6 @@ Partial Public Class fclsWheelCounter
     Private strOption As String
     Private strRxdata As String
     Private strLinetype As String
-    Private strLastSerial As String
     ''' <summary>
     ''' In VB.NET every name in this list takes the As Boolean type, so all five flags start as
     ''' False.
