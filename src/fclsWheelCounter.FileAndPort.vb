@@ -17,14 +17,14 @@ Partial Public Class fclsWheelCounter
     ''' the wheel compensation flag, followed by the list entries and then the comments.
     ''' </summary>
     Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
-        ' Purpose: To open a *.act file
+        ' Purpose: To open a *.dat file
         ' Used By: File->Open
 
         ' File Variables
         Dim intLoop As Integer
         Dim intSetupEntryQTY As Integer
         Dim intDiagEntryQTY As Integer
-        Dim intCommentsEntryQTY As Integer
+        Dim intWheelComp As Integer
         Dim strErrMsg As String
         Dim strBuffer As String = ""
         Dim strFileName As String
@@ -50,7 +50,7 @@ Partial Public Class fclsWheelCounter
                 intDiagEntryQTY = strBuffer.Substring(6)
                 Input(2, strBuffer)
                 ' This field skips only four characters, unlike the two counts above.
-                intCommentsEntryQTY = strBuffer.Substring(4)
+                intWheelComp = strBuffer.Substring(4)
 
                 For intLoop = 0 To intSetupEntryQTY - 1
                     Input(2, strBuffer)
@@ -73,7 +73,7 @@ Partial Public Class fclsWheelCounter
                 FileClose(2)
 
                 ' Set "Wheel Comp" checkbox accordingly.
-                If intCommentsEntryQTY = 1 Then
+                If intWheelComp = 1 Then
                     chkWheelComp.Checked = True
                 Else
                     chkWheelComp.Checked = False
@@ -203,7 +203,7 @@ Partial Public Class fclsWheelCounter
         '           one page at a time.
         ' Used By: docPrinter.PrintPage
 
-        Dim intPageBodyForm As Integer
+        Dim intLinesFilled As Integer
         Dim intNumberOfChar As Integer
         Dim intNumberOfLine As Integer
         Dim intYPos As Integer
@@ -235,9 +235,9 @@ Partial Public Class fclsWheelCounter
 
         Dim strWord As String = ParseWord()
 
-        ' intPageBodyForm starts at 0, so the first word is always taken. After that, the loop
+        ' intLinesFilled starts at 0, so the first word is always taken. After that, the loop
         ' stops once the text plus the next word fills a page.
-        While strWord <> "" And intPageBodyForm < intNumberOfLine
+        While strWord <> "" And intLinesFilled < intNumberOfLine
             m_strContent = m_strContent & strWord
             strWord = ParseWord()
 
@@ -246,7 +246,7 @@ Partial Public Class fclsWheelCounter
                                      fntContent, _
                                      New SizeF(intPageWidth, intPageBody), _
                                      New StringFormat(), _
-                                     intNumberOfChar, intPageBodyForm)
+                                     intNumberOfChar, intLinesFilled)
         End While
 
         ' If there are enough information to print on exactly one page   

@@ -24,23 +24,23 @@ Partial Public Class fclsWheelCounter
     Public Function BinByte(ByVal strHexbyte As String) As String
 
         Dim sbBinByte As Text.StringBuilder  'Binary byte as StringBuilder
-        Dim intMultiplier As Integer         'Value of the current bit
-        Dim bytMultiplicand As Byte          'Index of the current bit
-        Dim intProduct As Integer            'Remaining value to convert
+        Dim intBitValue As Integer           'Value of the current bit
+        Dim bytBitIndex As Byte              'Index of the current bit
+        Dim intRemainder As Integer          'Remaining value to convert
 
-        intMultiplier = 128
-        intProduct = CInt(Val("&H" & strHexbyte))
+        intBitValue = 128
+        intRemainder = CInt(Val("&H" & strHexbyte))
         sbBinByte = New Text.StringBuilder("00000000")
         'Strings of text (such as sbBinByte) are zero-based
 
-        For bytMultiplicand = 0 To 7
-            If intProduct >= intMultiplier Then
-                'Replace the character at index bytMultiplicand with a "1"
-                sbBinByte.Replace("0", "1", bytMultiplicand, 1)
-                intProduct = intProduct - intMultiplier
+        For bytBitIndex = 0 To 7
+            If intRemainder >= intBitValue Then
+                'Replace the character at index bytBitIndex with a "1"
+                sbBinByte.Replace("0", "1", bytBitIndex, 1)
+                intRemainder = intRemainder - intBitValue
             End If
-            'Divide intMultiplier by 2
-            intMultiplier /= 2
+            'Divide intBitValue by 2
+            intBitValue /= 2
         Next
         Return sbBinByte.ToString
 
@@ -101,30 +101,30 @@ Partial Public Class fclsWheelCounter
         'Create a string based upon the line of text
         'at the given index within the listbox.
 
-        Dim bytWhCmps As Byte   'Whether wheel comp value must be altered
+        Dim bytWheelComp As Byte   'Whether wheel comp value must be altered
         Dim strAuto As String                 'Autodetect type
-        Dim intRTN As Integer
+        Dim intIdNum As Integer
 
         UnitInfo = ""
         If chkWheelComp.Checked Then
-            bytWhCmps = 128
+            bytWheelComp = 128
         Else
-            bytWhCmps = 0
+            bytWheelComp = 0
         End If
 
         strAuto = lstSetup.Items(intIndex)
         Select Case strAuto.Substring(0, 1)
 
             Case "D"
-                UnitInfo = Chr(0 + bytWhCmps)
+                UnitInfo = Chr(0 + bytWheelComp)
             Case "N"
-                UnitInfo = Chr(1 + bytWhCmps)
+                UnitInfo = Chr(1 + bytWheelComp)
             Case "R"
-                UnitInfo = Chr(16 + bytWhCmps)
+                UnitInfo = Chr(16 + bytWheelComp)
 
         End Select
-        intRTN = Val("&H" & strAuto.Substring(11, 2))
-        UnitInfo = UnitInfo & Chr(intRTN)
+        intIdNum = Val("&H" & strAuto.Substring(11, 2))
+        UnitInfo = UnitInfo & Chr(intIdNum)
 
     End Function
 
@@ -161,23 +161,23 @@ Partial Public Class fclsWheelCounter
     Public Sub CalCount(ByVal hibyte As Byte, ByVal lobyte As Byte, _
         ByRef displayvalue As String)
 
-        Dim MondayMorningReverse As Boolean 'True if count is negative
+        Dim blnNegative As Boolean          'True if count is negative
         Dim wheelcount As Long              'Count of wheel passes
-        'Receives the bytes coming from the Monday
-        'Morning upload.  Calculates a value from the
+        'Receives the two bytes of a count from an
+        'upload.  Calculates a value from the
         'bytes and returns it in the displayvalue
         'variable.
 
-        MondayMorningReverse = False
+        blnNegative = False
 
 
         If BinByte(Hex(hibyte)).Substring(0, 1) = "1" Then
-            MondayMorningReverse = True
+            blnNegative = True
         End If
 
         wheelcount = hibyte * 256 + lobyte
 
-        If MondayMorningReverse Then
+        If blnNegative Then
             wheelcount = 65536 - wheelcount
         End If
 
@@ -185,7 +185,7 @@ Partial Public Class fclsWheelCounter
 
         If displayvalue = "0000" Then
             displayvalue = " " & displayvalue
-        ElseIf MondayMorningReverse Then
+        ElseIf blnNegative Then
             displayvalue = "-" & displayvalue
         Else
             displayvalue = "+" & displayvalue
@@ -198,22 +198,22 @@ Partial Public Class fclsWheelCounter
 
         'Reads initialization data from the "CUSTOMER.INI" file
 
-        Dim strInitStrings As String  'Line containing comport selection
+        Dim strComport As String      'Line containing comport selection
         Dim strSoftware As String     'Line containing software mode
         Dim strCustomer As String     'Line containing customer-specific changes
 
-        strInitStrings = ""
+        strComport = ""
         strSoftware = ""
         strCustomer = ""
 
         FileOpen(1, "CUSTOMER.INI", OpenMode.Input, OpenAccess.Read)
-        Input(1, strInitStrings)
+        Input(1, strComport)
         Input(1, strSoftware)
         Input(1, strCustomer)
         FileClose(1)
-        strInitStrings = strInitStrings.Substring(8, 4)
-        srlPort.PortName = strInitStrings
-        Select Case strInitStrings
+        strComport = strComport.Substring(8, 4)
+        srlPort.PortName = strComport
+        Select Case strComport
             Case "COM1"
                 mnuCom1.Checked = True
             Case "COM2"
@@ -303,15 +303,15 @@ Partial Public Class fclsWheelCounter
         Dim bytI As Byte                                     'Integer counter
         Dim intCoilData As Integer                           'Integer value of data
         Dim intLowbyte As Integer                            'Integer value of low byte of 2-byte data
-        Dim intOld As Integer                                'Integer value of old data
+        Dim intDiff As Integer                               'Difference of analog value and baseline byte
         Dim intHighbyte As Integer
         Dim bytNum As Byte                                   'Number of leading bytes to skip (RS-232)
         Dim strData As String = ""                           'Data from serial port
-        Dim strHeXcoilData As String                         'Hex and string form of data
+        Dim strHexCoilData As String                         'Hex and string form of data
         Dim strLowByte As String                             'Hex and string form of low byte of old data
         Dim strHighByte As String                            'Hex and string form of high byte of old data
         Dim strST(7) As String
-        Dim strTxd(7) As String
+        Dim strRxd(7) As String
         Dim strCommand As String
 
         bytNum = 0
@@ -367,67 +367,67 @@ Cycle:      For bytI = 0 To 7
                     Exit Sub
                 End If
                 strData = strData.Substring(bytNum, 4)
-                strTxd(bytI) = strData
+                strRxd(bytI) = strData
             Next
 Display:    For bytI = 0 To 7
                 Application.DoEvents()
-                intCoilData = Asc(strTxd(bytI).Substring(2, 1))
+                intCoilData = Asc(strRxd(bytI).Substring(2, 1))
 
-                strHeXcoilData = Hex(intCoilData)
-                If Len(strHeXcoilData) = 1 Then strHeXcoilData = "0" & strHeXcoilData
+                strHexCoilData = Hex(intCoilData)
+                If Len(strHexCoilData) = 1 Then strHexCoilData = "0" & strHexCoilData
 
                 Select Case bytI
 
                     Case 0 To 3
                         Select Case bytI
                             Case 0
-                                txtThreshold1P.Text = strHeXcoilData
+                                txtThreshold1P.Text = strHexCoilData
                             Case 1
-                                txtThreshold1N.Text = strHeXcoilData
+                                txtThreshold1N.Text = strHexCoilData
                             Case 2
-                                txtThreshold2P.Text = strHeXcoilData
+                                txtThreshold2P.Text = strHexCoilData
                             Case 3
-                                txtThreshold2N.Text = strHeXcoilData
+                                txtThreshold2N.Text = strHexCoilData
                         End Select
 
                     Case 4 To 5
-                        intHighbyte = Asc(strTxd(bytI).Substring(2, 1))
-                        intLowbyte = Asc(strTxd(bytI).Substring(1, 1))
+                        intHighbyte = Asc(strRxd(bytI).Substring(2, 1))
+                        intLowbyte = Asc(strRxd(bytI).Substring(1, 1))
                         strHighByte = Hex(intHighbyte)
                         strLowByte = Hex(intLowbyte)
                         If Len(strHighByte) = 1 Then strHighByte = "0" & strHighByte
                         If Len(strLowByte) = 1 Then strLowByte = "0" & strLowByte
-                        strHeXcoilData = strHighByte & "/" & strLowByte
+                        strHexCoilData = strHighByte & "/" & strLowByte
                         Select Case bytI
                             Case 4
-                                lblSensitivity.Text = strHeXcoilData
+                                lblSensitivity.Text = strHexCoilData
                             Case 5
-                                lblBaseline.Text = strHeXcoilData
+                                lblBaseline.Text = strHexCoilData
                         End Select
                     Case 6 To 7
-                        strHeXcoilData = Hex(intCoilData)
-                        If Len(strHeXcoilData) = 1 Then strHeXcoilData = "0" & strHeXcoilData
+                        strHexCoilData = Hex(intCoilData)
+                        If Len(strHexCoilData) = 1 Then strHexCoilData = "0" & strHexCoilData
                         Select Case bytI
                             Case 6
-                                lblAnalog1.Text = strHeXcoilData
-                                intOld = Math.Abs(intCoilData - intLowbyte)
-                                lblDiff1.Text = intOld.ToString
-                                If intOld < 8 Then
+                                lblAnalog1.Text = strHexCoilData
+                                intDiff = Math.Abs(intCoilData - intLowbyte)
+                                lblDiff1.Text = intDiff.ToString
+                                If intDiff < 8 Then
                                     lblDiff1.BackColor = Color.Red
-                                ElseIf intOld = 8 Then
+                                ElseIf intDiff = 8 Then
                                     lblDiff1.BackColor = Color.Yellow
-                                ElseIf intOld > 8 Then
+                                ElseIf intDiff > 8 Then
                                     lblDiff1.BackColor = Color.Green
                                 End If
                             Case 7
-                                lblAnalog2.Text = strHeXcoilData
-                                intOld = Math.Abs(intCoilData - intHighbyte)
-                                lblDiff2.Text = intOld.ToString
-                                If intOld < 8 Then
+                                lblAnalog2.Text = strHexCoilData
+                                intDiff = Math.Abs(intCoilData - intHighbyte)
+                                lblDiff2.Text = intDiff.ToString
+                                If intDiff < 8 Then
                                     lblDiff2.BackColor = Color.Red
-                                ElseIf intOld = 8 Then
+                                ElseIf intDiff = 8 Then
                                     lblDiff2.BackColor = Color.Yellow
-                                ElseIf intOld > 8 Then
+                                ElseIf intDiff > 8 Then
                                     lblDiff2.BackColor = Color.Green
                                 End If
                         End Select
@@ -436,7 +436,7 @@ Display:    For bytI = 0 To 7
             If chkMonitor.Checked Then GoTo Cycle
             lblWSStatus.Text = " Read complete."
 
-        Catch eX As Exception
+        Catch ex As Exception
             MainErrorTrap()
         Finally
             If srlPort.IsOpen Then srlPort.Close()
@@ -458,7 +458,7 @@ Display:    For bytI = 0 To 7
         Dim strCommand As String    'Data sent in packet to operate desired function
         Dim strTxd As String        'Serial port transmission string
         Dim strData As String = ""       'Data field in serial port string
-        Dim strTxdw(3) As String    'Array of words sent to wheel sensor
+        Dim strRxdw(3) As String    'Array of words received from the unit
 
         bytNum = 0
         blnfirstmonitor = False
@@ -474,8 +474,8 @@ Display:    For bytI = 0 To 7
             Cursor.Current = Cursors.WaitCursor
 
             Dim strWSDateTime As String
-            Dim strYear As String
-            Dim strMonth As String
+            Dim strFirst As String
+            Dim strSecond As String
             lblUnitStamp.Text = ""
             lblUnitStamp.Refresh()
 
@@ -514,13 +514,13 @@ READ:
 
                 End If
                 strData = strData.Substring(bytNum, 4)
-                strTxdw(bytI) = strData
+                strRxdw(bytI) = strData
             Next
             If blnReceived Then
                 For bytI = 0 To 2 'there are only 3 data values for the time stamp
-                    strYear = Format(Asc(strTxdw(bytI).Substring(1, 1)), "00")
-                    strMonth = Format(Asc(strTxdw(bytI).Substring(2, 1)), "00")
-                    lblUnitStamp.Text = lblUnitStamp.Text & strYear & strMonth
+                    strFirst = Format(Asc(strRxdw(bytI).Substring(1, 1)), "00")
+                    strSecond = Format(Asc(strRxdw(bytI).Substring(2, 1)), "00")
+                    lblUnitStamp.Text = lblUnitStamp.Text & strFirst & strSecond
                 Next
 
                 If optWSDateTime.Checked Then
@@ -531,7 +531,7 @@ READ:
                 lblDTStatus.Text = " Upload complete."
             End If
 
-        Catch eX As Exception
+        Catch ex As Exception
             MainErrorTrap()
         Finally
             If srlPort.IsOpen Then srlPort.Close()
@@ -612,7 +612,7 @@ READ:
                 End Select
             Next
 
-        Catch eX As Exception
+        Catch ex As Exception
             MainErrorTrap()
         Finally
             If srlPort.IsOpen Then srlPort.Close()
@@ -634,9 +634,9 @@ READ:
         Dim bytWordNumber As Byte                      'Number of word to be uploaded--to serve as the loop limit
         Dim strTransmission As String                  'Package sent to the wheel sensor
         Dim strData As String = ""                     'Info. returned from wheel sensor
-        Dim bytMMDetect As Byte                        'High byte of mod count
-        Dim bytMMCount As Byte                         'Low byte of mod count
-        Dim strMModCount As String = ""                'Modulo count
+        Dim bytMMCountHigh As Byte                     'High byte of mod count
+        Dim bytMMCountLow As Byte                      'Low byte of mod count
+        Dim strMModCount As String = ""                'Module count
         Dim strDetect As String                        'Autodetect type for a given index
         Dim bytCompValue As Byte                       'Low byte of wheel comp
         Dim bytCompCount As Byte                       'High byte of wheel comp
@@ -676,10 +676,10 @@ READ:
                     'Read all 6 bytes (even short-read one)
                     strData = strData.Substring(bytNum, srlPort.ReceivedBytesThreshold - bytNum)
                     If blnReadMode Then
-                        'Monday Morning Count
-                        bytMMCount = Asc(strData.Substring(2, 1))
-                        bytMMDetect = Asc(strData.Substring(1, 1))
-                        CalCount(bytMMDetect, bytMMCount, strMModCount)
+                        'Module count
+                        bytMMCountLow = Asc(strData.Substring(2, 1))
+                        bytMMCountHigh = Asc(strData.Substring(1, 1))
+                        CalCount(bytMMCountHigh, bytMMCountLow, strMModCount)
                         lblModCount.Text = strMModCount
                         lblMMStatus.Text = " Upload complete."
                         Exit For
@@ -731,7 +731,7 @@ READ:
                 grpSensorScan.Enabled = True
             End If
 
-        Catch eX As Exception
+        Catch ex As Exception
             MainErrorTrap()
         Finally
             If srlPort.IsOpen Then srlPort.Close()

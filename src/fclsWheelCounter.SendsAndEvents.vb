@@ -19,8 +19,8 @@ Partial Public Class fclsWheelCounter
         Dim bytErrOffset As Byte = 0
         Dim strDaTi As String
         Dim strChar As String
-        Dim strSetThresholds As String
-        Dim strRxdata As String = ""
+        Dim strSendData As String
+        Dim strData As String = ""
         Try
             ' The clock timer is off while sending, so its ticks do not run between the writes.
             Timer1.Enabled = False
@@ -58,16 +58,16 @@ Partial Public Class fclsWheelCounter
                 strDaTi = stamp(bytL)
                 ' Packet: STX, command, 160 + part index, ".", stamp part, ETX. Part 1 gives
                 ' sub-code 161.
-                strSetThresholds = ControlChars.Stx & strChar & Chr(160 + bytL) & "." & strDaTi & ControlChars.Etx
-                UniRead(strSetThresholds, strRxdata, blnAutoDetect)
+                strSendData = ControlChars.Stx & strChar & Chr(160 + bytL) & "." & strDaTi & ControlChars.Etx
+                UniRead(strSendData, strData, blnAutoDetect)
                 If blnReceived Then
                     ' A reply shorter than offset + 4 chars throws here and ends in MainErrorTrap.
-                    strRxdata = strRxdata.Substring(bytErrOffset, 4) 'justify valid data
+                    strData = strData.Substring(bytErrOffset, 4) 'justify valid data
                     ' Chars 1 and 2 of the reply window are the echoed payload. A stamp part that
                     ' is not exactly two chars can never match.
-                    strRxdata = strRxdata.Substring(1, 2)
+                    strData = strData.Substring(1, 2)
                     lblDTStatus.Text = " Download complete."
-                    If strRxdata <> strDaTi Then
+                    If strData <> strDaTi Then
                         MessageBox.Show("Verify Error.", "Communication Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         lblDTStatus.Text = " Download failure."
                         With srlPort
@@ -109,7 +109,7 @@ Partial Public Class fclsWheelCounter
         Dim bytErrOffset As Byte = 0
         Dim strSendData As String
         Dim strSetIDNum As String
-        Dim strRxdata As String = ""
+        Dim strData As String = ""
         Dim bytNewIDnum As Byte
         Dim bytOldIDnum As Byte
         Try
@@ -146,11 +146,11 @@ Partial Public Class fclsWheelCounter
                 .DiscardInBuffer()
                 .DiscardOutBuffer()
             End With
-            UniRead(strSendData, strRxdata, blnAutoDetect)
+            UniRead(strSendData, strData, blnAutoDetect)
             If blnReceived Then
-                strRxdata = strRxdata.Substring(bytErrOffset, 4) 'justify valid data
-                strRxdata = strRxdata.Substring(1, 2)
-                If strRxdata <> strSetIDNum Then
+                strData = strData.Substring(bytErrOffset, 4) 'justify valid data
+                strData = strData.Substring(1, 2)
+                If strData <> strSetIDNum Then
                     MessageBox.Show("Verify Error.", "Communication Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     lblWSStatus.Text = " Download failure."
                     Exit Sub
@@ -187,7 +187,7 @@ Partial Public Class fclsWheelCounter
         Dim bytL As Integer
         Dim strSetIDNum As String
         Dim strSendData As String
-        Dim strRxdata As String = ""
+        Dim strData As String = ""
         blnfirstmonitor = False
         Try
             With lblMMStatus
@@ -216,11 +216,11 @@ Partial Public Class fclsWheelCounter
                 ' The unit index goes out as a raw char in the third position, so pass 3 sends
                 ' Chr(3).
                 strSendData = ControlChars.Stx & Chr(152) & Chr(bytL) & "." & strSetIDNum & ControlChars.Etx
-                UniRead(strSendData, strRxdata, blnAutoDetect)
+                UniRead(strSendData, strData, blnAutoDetect)
                 If blnReceived Then
-                    strRxdata = strRxdata.Substring(bytErrOffset, 4) 'justify valid data
-                    strRxdata = strRxdata.Substring(1, 2)
-                    If strRxdata <> strSetIDNum Then
+                    strData = strData.Substring(bytErrOffset, 4) 'justify valid data
+                    strData = strData.Substring(1, 2)
+                    If strData <> strSetIDNum Then
                         MsgBox("Verify Error.", MsgBoxStyle.Critical, "Communication Error")
                         lblMMStatus.Text = " Download failure."
                         Exit Sub
@@ -255,12 +255,12 @@ Partial Public Class fclsWheelCounter
         Dim bytByte1 As Byte
         Dim bytByte2 As Byte
         Dim bytCoilStart As Byte
-        Dim bytSign As Integer
-        Dim bytMSB As Integer
+        Dim intCoilValue As Integer
+        Dim intSignBit As Integer
         Dim bytItem As Integer
         Dim bytFrame As Integer
         Dim lstItem As ListViewItem
-        Dim bytWindowSize As Integer
+        Dim intDrift As Integer
         Dim strItemValue As String
         Dim strMonData As String = ""
         lstMonitor.Items.Clear()
@@ -326,15 +326,15 @@ Partial Public Class fclsWheelCounter
                         bytFrame = Asc(Mid(strMonData, 2, 1))
                         bytByte1 = CByte(Asc(Mid(strMonData, 6, 1))) 'MSB
                         bytByte2 = CByte(Asc(Mid(strMonData, 7, 1))) 'LSB
-                        bytMSB = bytByte1 And &H80
+                        intSignBit = bytByte1 And &H80
                         ' The top 14 bits of MSB:LSB hold the value. With the MSB high bit set,
                         ' 16384 is taken off, so the range is -8192 to 8191. MSB &H01, LSB &H00
                         ' gives 64; MSB &HFF, LSB &HFC gives 16383 - 16384 = -1.
-                        bytSign = CInt(Int(((bytByte1 * 256 + bytByte2)) / 4))
-                        If bytMSB = &H80 Then
-                            bytSign -= 16384 'because &HC000 is the offset used for negative numbers.
+                        intCoilValue = CInt(Int(((bytByte1 * 256 + bytByte2)) / 4))
+                        If intSignBit = &H80 Then
+                            intCoilValue -= 16384 'because &HC000 is the offset used for negative numbers.
                         End If
-                        strItemValue = CStr(bytSign)
+                        strItemValue = CStr(intCoilValue)
                         If lstMonitor.Items.Count > 0 Then
                             For bytItem = 0 To lstMonitor.Items.Count - 1 'search our monitor for the data from the frame
                                 If bytFrame = CInt(lstMonitor.Items(bytItem).Text) Then
@@ -343,12 +343,12 @@ Partial Public Class fclsWheelCounter
                                     ' minus current on even frames. First 100, now 120 gives 20 on
                                     ' an odd frame and -20 on an even one.
                                     If Odd(CStr(bytFrame)) Then  'Coil readings are read in pairs.
-                                        bytWindowSize = (bytSign - intInitialCoilValues(bytFrame))
+                                        intDrift = (intCoilValue - intInitialCoilValues(bytFrame))
                                     Else
-                                        bytWindowSize = (intInitialCoilValues(bytFrame) - bytSign)
+                                        intDrift = (intInitialCoilValues(bytFrame) - intCoilValue)
                                     End If
-                                    lstMonitor.Items(bytItem).SubItems(3).Text = CStr(bytWindowSize)
-                                    intChange(bytFrame) = bytSign 'keep updating the frame on our array so we can see where coils stand individually
+                                    lstMonitor.Items(bytItem).SubItems(3).Text = CStr(intDrift)
+                                    intChange(bytFrame) = intCoilValue 'keep updating the frame on our array so we can see where coils stand individually
                                     blnFound = True
                                     Exit For
                                 End If
@@ -571,12 +571,12 @@ Partial Public Class fclsWheelCounter
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
-        Dim dtmDTStuff As Date = Now
+        Dim dtmNow As Date = Now
         ' The clock timer runs only while the tab at index 2 is shown.
         If TabControl1.SelectedIndex = 2 Then
             lblUnitStamp.Text = ""
-            lblCurrentDate.Text = dtmDTStuff.ToLongDateString
-            lblCurrentTime.Text = dtmDTStuff.ToLongTimeString
+            lblCurrentDate.Text = dtmNow.ToLongDateString
+            lblCurrentTime.Text = dtmNow.ToLongTimeString
             Timer1.Enabled = True
         Else
             Timer1.Enabled = False
@@ -584,12 +584,12 @@ Partial Public Class fclsWheelCounter
     End Sub
 
     Private Sub txtIdNum_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles txtIdNum.DoubleClick
-        intTextIndex = 1
+        IntTextIndex = 1
         dlgKeyPad.Show()
     End Sub
 
     Private Sub txtIdNum_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtIdNum.GotFocus
-        intTextIndex = 1
+        IntTextIndex = 1
     End Sub
 
     Private Sub txtIdNum_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNewIDNum.KeyPress, txtIdNum.KeyPress

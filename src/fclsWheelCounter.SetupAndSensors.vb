@@ -343,7 +343,7 @@ MainErrorTrap:
         Dim blnGoodDiag As Boolean = True
         Dim strResult As String = ""
         Dim strTempReadValue As String
-        Dim bytLoop As Byte
+        Dim bytValue As Byte
         Dim strTempAddress As String
 
         On Error GoTo MainErrorTrap
@@ -460,28 +460,28 @@ MainErrorTrap:
 
                             strLastReadValue(bytStorage) = strTemp
 
-                            bytLoop = Asc(Mid(strAddress, 3, 1))
+                            bytValue = Asc(Mid(strAddress, 3, 1))
 
-                            ' bytLoop is byte 3 as a number, so the limits below are decimal.
+                            ' bytValue is byte 3 as a number, so the limits below are decimal.
                             If bytStorage = 0 Then
 
                                 'Lo carrier should be 10/5 * 100
-                                If Not bytLoop = 5 And Not bytLoop = 10 Then blnGoodDiag = False
+                                If Not bytValue = 5 And Not bytValue = 10 Then blnGoodDiag = False
 
                             ElseIf bytStorage = 1 Then
 
                                 'Lo cleave should be 14/8 * 255
-                                If Not bytLoop = 8 And Not bytLoop = 14 Then blnGoodDiag = False
+                                If Not bytValue = 8 And Not bytValue = 14 Then blnGoodDiag = False
 
                             ElseIf bytStorage = 2 Then
 
                                 'Hi carrier should be 10/5 * 100
-                                If Not bytLoop = 5 And Not bytLoop = 10 Then blnGoodDiag = False
+                                If Not bytValue = 5 And Not bytValue = 10 Then blnGoodDiag = False
 
                             ElseIf bytStorage = 3 Then
 
                                 'Hi cleave should be 14/8 * 255
-                                If Not bytLoop = 8 And Not bytLoop = 14 Then blnGoodDiag = False
+                                If Not bytValue = 8 And Not bytValue = 14 Then blnGoodDiag = False
 
                             End If
 
@@ -599,7 +599,7 @@ MainErrorTrap:
     Private Sub btnScanAll_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles btnScanAll.Click
 
-        Dim bytLoop As Byte
+        Dim bytBlink As Byte
         Dim bytHiCount As Byte
         Dim bytLoCount As Byte
         Dim intCount As Integer
@@ -790,17 +790,17 @@ MainErrorTrap:
             End If
 
             'Flashing red light
-            If bytLoop = 0 Then
+            If bytBlink = 0 Then
 
                 Label3.ForeColor = Color.Black
 
-                bytLoop = 1
+                bytBlink = 1
 
             Else
 
                 Label3.ForeColor = Color.Red
 
-                bytLoop = 0
+                bytBlink = 0
 
             End If
 
@@ -852,7 +852,7 @@ MainErrorTrap:
         Dim dblTimer As Double
         Dim intNewCount As Integer
         Dim intDiff As Integer
-        Dim intPreVCount As Integer
+        Dim intPrevCount As Integer
         Dim intMainSum As Integer
         Dim strAddress As String
         Dim strTemp As String = ""
@@ -898,7 +898,7 @@ MainErrorTrap:
 
             blnStopped = False
 
-            Dim myPtr As Int32 = 0
+            Dim intBlink As Integer = 0
 
             Do Until blnStopped
 
@@ -934,9 +934,9 @@ MainErrorTrap:
 
                 intNewCount = Val(strCount)
 
-                intDiff = intNewCount - intPreVCount
+                intDiff = intNewCount - intPrevCount
 
-                ' The first reading only sets intPreVCount, so the total starts at zero.
+                ' The first reading only sets intPrevCount, so the total starts at zero.
                 If blnFirstScan = True Then
 
                     intDiff = 0
@@ -969,7 +969,7 @@ MainErrorTrap:
 
                 lblWheelCount.Text = Format(intFinalSum, "0000")
 
-                intPreVCount = intNewCount
+                intPrevCount = intNewCount
 
                 'Give it some time
                 dblTimer = DateAndTime.Timer + 0.05
@@ -985,19 +985,19 @@ MainErrorTrap:
                 Loop Until DateAndTime.Timer >= dblTimer
 
                 ' Label3 turns red on the fourth pass and then changes colour every second pass.
-                If myPtr = 6 Then
+                If intBlink = 6 Then
 
                     Label3.ForeColor = Color.Black
-                    myPtr = 1
+                    intBlink = 1
 
-                ElseIf myPtr = 3 Then
+                ElseIf intBlink = 3 Then
 
                     Label3.ForeColor = Color.Red
-                    myPtr = 4
+                    intBlink = 4
 
                 End If
 
-                myPtr = myPtr + 1
+                intBlink = intBlink + 1
 
                 btnScanStop.Select()
 

@@ -12,8 +12,7 @@ Partial Public Class fclsWheelCounter
     Private strRxdata As String
     Private strLinetype As String
     ''' <summary>
-    ''' In VB.NET every name in this list takes the As Boolean type, so all five flags start as
-    ''' False.
+    ''' All four flags start as False.
     ''' </summary>
     Private blnReceived As Boolean
     Private blnStopped As Boolean
