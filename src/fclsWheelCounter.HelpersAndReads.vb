@@ -325,14 +325,14 @@ Partial Public Class fclsWheelCounter
 
             strCommand = Chr(Val("&H" & txtIdNum.Text))
 
-            strST(0) = stx & strCommand & Chr(0) & etx 'First byte of coil card data
-            strST(1) = stx & strCommand & Chr(1) & etx 'Second Etc. . .
-            strST(2) = stx & strCommand & Chr(2) & etx
-            strST(3) = stx & strCommand & Chr(3) & etx
-            strST(4) = stx & strCommand & Chr(4) & etx 'Sensitivity value (2 bytes including low and high values)
-            strST(5) = stx & strCommand & Chr(5) & etx 'Baseline value (2 bytes including low and high values)
-            strST(6) = stx & strCommand & Chr(170) & etx 'Analog 1 data
-            strST(7) = stx & strCommand & Chr(165) & etx 'Analog 2 data
+            strST(0) = Stx & strCommand & Chr(0) & Etx 'First byte of coil card data
+            strST(1) = Stx & strCommand & Chr(1) & Etx 'Second Etc. . .
+            strST(2) = Stx & strCommand & Chr(2) & Etx
+            strST(3) = Stx & strCommand & Chr(3) & Etx
+            strST(4) = Stx & strCommand & Chr(4) & Etx 'Sensitivity value (2 bytes including low and high values)
+            strST(5) = Stx & strCommand & Chr(5) & Etx 'Baseline value (2 bytes including low and high values)
+            strST(6) = Stx & strCommand & Chr(170) & Etx 'Analog 1 data
+            strST(7) = Stx & strCommand & Chr(165) & Etx 'Analog 2 data
 
             btnSendCoilData.Enabled = False 'Protect
             btnReadCoilData.Enabled = False 'from a user
@@ -504,7 +504,7 @@ READ:
                 If bytI = 3 Then
                     strCommand = Chr(255)
                 End If
-                strTxd = stx & strWSDateTime & strCommand & etx
+                strTxd = Stx & strWSDateTime & strCommand & Etx
 
                 UniRead(strTxd, strData, blnAutoDetect)
                 If blnReceived = False Then
@@ -592,7 +592,7 @@ READ:
                     .DiscardOutBuffer()
                 End With
 READ:
-                strCommand = stx & Chr(&H99) & strTxdw(bytI) & etx
+                strCommand = Stx & Chr(&H99) & strTxdw(bytI) & Etx
                 UniRead(strCommand, strData, blnAutoDetect)
                 If blnReceived = False Then
                     lblWSStatus.Text = " Upload failure."
@@ -670,7 +670,7 @@ READ:
                 End If
 
 READ:
-                strTransmission = stx & Chr(&H98) & Chr(bytWordNumber) & etx
+                strTransmission = Stx & Chr(&H98) & Chr(bytWordNumber) & Etx
                 UniRead(strTransmission, strData, blnAutoDetect)
                 If blnReceived Then
                     'Read all 6 bytes (even short-read one)

@@ -238,7 +238,7 @@ Partial Public Class fclsWheelCounter
 
             End With
 
-            strCommand = Chr(2) & Chr(bytCount) & Chr(213) & Chr(3)
+            strCommand = Stx & Chr(bytCount) & Chr(213) & Etx
 
             UniRead(strCommand, strAddress, blnAutoDetect)
 
@@ -409,7 +409,7 @@ MainErrorTrap:
 
             End With
 
-            strValue = Chr(2) & strTempAddress & Chr(213) & Chr(3)
+            strValue = Stx & strTempAddress & Chr(213) & Etx
 
             UniRead(strValue, strAddress, blnAutoDetect)
 
@@ -430,7 +430,7 @@ MainErrorTrap:
                     ' probe, the same value AutoDetect uses for its probes.
                     blnAutoDetect = False
 
-                    strValue = Chr(2) & strTempAddress & strCommand(bytStorage) & Chr(3)
+                    strValue = Stx & strTempAddress & strCommand(bytStorage) & Etx
 
                     UniRead(strValue, strAddress, blnAutoDetect)
 
@@ -670,7 +670,7 @@ MainErrorTrap:
 
             strTemp = lstSetup.Items(intCount)
 
-            Dim strCommand As String = Chr(2) & strAddress & Chr(173) & Chr(3)
+            Dim strCommand As String = Stx & strAddress & Chr(173) & Etx
 
             UniRead(strCommand, strMainCount, blnAutoDetect)
 
@@ -912,7 +912,7 @@ MainErrorTrap:
 
                 End With
 
-                strCommand = Chr(2) & strAddress & Chr(173) & (Chr(3))
+                strCommand = Stx & strAddress & Chr(173) & Etx
 
                 UniRead(strCommand, strMainCount, blnAutoDetect)
 
@@ -1143,7 +1143,7 @@ MainErrorTrap:
                 strTemp = Chr(intTemp1) & Chr(intTemp2)
 
                 ' Frame: STX (2), sensor ID byte, write index 0..4, ".", two data bytes, ETX (3).
-                strCommand = Chr(2) & strIdNum & Chr(bytCount) & "." & strTemp & Chr(3)
+                strCommand = Stx & strIdNum & Chr(bytCount) & "." & strTemp & Etx
 
                 UniRead(strCommand, strAddress, blnAutoDetect)
 
